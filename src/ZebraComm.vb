@@ -249,11 +249,11 @@ Public Class ZebraComm
         ' return value of ConnectEthernet or ConnectSerial.
         If Not IsConnected Then
             If TypeOf c Is SerialConnection Then
-                LogWrite(LogLevel.StatusUpdate, "ZebraComm: {0} {1}", {DirectCast(c, SerialConnection).ToString(), If(IsConnected, "Connected", "Disconnected")})
+                Log.Message(LogLevel.StatusUpdate, "ZebraComm: {0} {1}", {DirectCast(c, SerialConnection).ToString(), If(IsConnected, "Connected", "Disconnected")})
             ElseIf TypeOf c Is EthernetConnection Then
-                LogWrite(LogLevel.StatusUpdate, "ZebraComm: {0} {1}", {DirectCast(c, EthernetConnection).ToString(), If(IsConnected, "Connected", "Disconnected")})
+                Log.Message(LogLevel.StatusUpdate, "ZebraComm: {0} {1}", {DirectCast(c, EthernetConnection).ToString(), If(IsConnected, "Connected", "Disconnected")})
             Else
-                LogWrite(LogLevel.StatusUpdate, "ZebraComm: {0}", {If(IsConnected, "Connected", "Disconnected")})
+                Log.Message(LogLevel.StatusUpdate, "ZebraComm: {0}", {If(IsConnected, "Connected", "Disconnected")})
             End If
 
             RaiseEvent ConnectionStatusChanged(Me, IsConnected)
@@ -265,7 +265,7 @@ Public Class ZebraComm
         Try
             ProcessData(data, length)
         Catch ex As Exception
-            LogWrite(LogLevel.DetailedError, "Processing {0}", {ByteStreamHelpers.Exception(ex)})
+            Log.Message(LogLevel.DetailedError, "Processing {0}", {ByteStreamHelpers.Exception(ex)})
             Stop
         End Try
     End Sub
@@ -340,7 +340,7 @@ Public Class ZebraComm
 
     Private Sub Enqueue(replyText$)
 
-        LogWrite(LogLevel.CommDataSent, "Received: {0}", {replyText})
+        Log.Message(LogLevel.CommDataSent, "Received: {0}", {replyText})
 
         ' Holds at most 100 replies; the oldest is lost first.
         If ReplyQueue.Count >= 100 Then
@@ -355,14 +355,14 @@ Public Class ZebraComm
 
         ' Short unfixed lines trigger a dump of the recent received bytes.
         If newLine.Length < 4 Then
-            LogWrite(LogLevel.DumpStringASCII, "TAG ReplyOverride (ASCII)={0}", {newLine.Trim()})
+            Log.Message(LogLevel.DumpStringASCII, "TAG ReplyOverride (ASCII)={0}", {newLine.Trim()})
             RxHistory.WriteToFile()
             Return
         End If
 
         If String.Compare(newLine.Substring(0, 4), "R510", True) = 0 Then
             If newLine.Length < 10 Then
-                LogWrite(LogLevel.DumpString, "TAG ReplyOverride (HEX)={0}", {newLine.Trim()})
+                Log.Message(LogLevel.DumpString, "TAG ReplyOverride (HEX)={0}", {newLine.Trim()})
                 Return
             End If
             String.Compare(newLine.Substring(6, 4), "0001", True)
@@ -440,7 +440,7 @@ Public Class ZebraComm
                         IO.File.WriteAllText(FileDirectory$ & FileName$, stringOut$)
                     End SyncLock
                 Catch ex As Exception
-                    LogWrite(LogLevel.DetailedError, "RxHistory file write failed: " & ByteStreamHelpers.Exception(ex), {})
+                    Log.Message(LogLevel.DetailedError, "RxHistory file write failed: " & ByteStreamHelpers.Exception(ex), {})
                     Stop
                 End Try
 

@@ -18,7 +18,7 @@ Partial Public Class frmMain
 
         Me.Text = String.Format("{0} v{1}", My.Application.Info.Title, My.Application.Info.Version.ToString())
         lblVersion.Text = String.Format("Version {0}", My.Application.Info.Version.ToString())
-        lblStatus.Text = Nothing
+        lblPrintStatus.Text = Nothing
 
         Log.StartNewLogSection()
 
@@ -64,8 +64,8 @@ Partial Public Class frmMain
         _printerControl.Connect()
 
         ' The bar runs from 0 to 100, so Position is a percentage.
-        pbPrintProgress.Position = 0
-        pbPrintProgress.Properties.Maximum = 100
+        ProgressBarControl1.Position = 0
+        ProgressBarControl1.Properties.Maximum = 100
 
         lblPrintStatus.Text = "Ready"
 
@@ -76,14 +76,14 @@ Partial Public Class frmMain
         AddHandler _formValidator.ControlValidated, AddressOf FormValidator_ControlValidated
 
         _formValidator.AddControl(
-            txtAimPartNumber,
+            txtPartNumber,
             Nothing,
             New FormValidator.CustomValidator(AddressOf ValidateAIMPartNumber),
             True
         )
 
         _formValidator.AddControl(
-            txtQuantity,
+            txtQty,
             1,
             1,
             9999,
@@ -91,7 +91,7 @@ Partial Public Class frmMain
             True
         )
 
-        _runMode = RunModes.Normal
+        _runMode = RunModes.Idle
 
     End Sub
 
@@ -167,7 +167,7 @@ Partial Public Class frmMain
 
         Else
 
-            ProcessScannedBarcode(scanData)
+            HandleBarcodeRead(scanData)
 
         End If
 

@@ -1,11 +1,11 @@
 Imports NorthernApex
 Imports NorthernApex.Logger
 Imports NorthernApex.Windows.Forms
-Imports NA = NorthernApex.GalaxyTRACK.AIM
+Imports NA = RenleTro.GalaxyTRACK.AIM
 
-Imports ZebraScanEng = NorthernApex.Zebra.BarcodeEngine.BarcodeEngine
-Imports ZBCData = NorthernApex.Zebra.BarcodeEngine.BarcodeScanData
-Imports ZBCType = NorthernApex.Zebra.BarcodeEngine.BarcodeDataType
+Imports ZebraScanEng = RenleTro.Zebra.BarcodeEngine.BarcodeEngine
+Imports ZBCData = RenleTro.Zebra.BarcodeEngine.BarcodeScanData
+Imports ZBCType = RenleTro.Zebra.BarcodeEngine.BarcodeDataType
 
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
@@ -27,7 +27,7 @@ Partial Public Class frmMain
 
 				' The log records the untrimmed data, while the message box shows the trimmed
 				' text.
-				LogMsg(Logger.LogLevel.WARNING, _
+				Log.Message(Logger.LogLevel.WARNING, _
 					"Unknown barcode type - data = '{0}' - type = '{1}' - parsed as '{2}'", _
 					Barcode.BarcodeData, _
 					Barcode.BarcodeDataType, _
@@ -50,19 +50,19 @@ Partial Public Class frmMain
 
 		If (BarcodeData.StartsWith("VI.")) Then
 
-			cboAIMPartNumber.Text = BarcodeData
+			txtPartNumber.Text = BarcodeData
 			Exit Sub
 
 		End If
 
 		If (BarcodeData.StartsWith("http")) Then
 
-			cboBarrelSize.Text = BarcodeData
+			txtQty.Text = BarcodeData
 			Exit Sub
 
 		End If
 
-		LogMsg(Logger.LogLevel.WARNING, _
+		Log.Message(Logger.LogLevel.WARNING, _
 			"unknown barcode type - data = '{0}' - type = '{1}' - parsed as '{2}'", _
 			Barcode.BarcodeData, _
 			Barcode.BarcodeDataType, _
@@ -88,8 +88,8 @@ Partial Public Class frmMain
 		' builds the run from CurrentPart.
 		CurrentPart = Nothing
 
-		AssignLabel(lblDescription, CStr(Nothing))
-		AssignLabel(lblPartIsRework, CStr(Nothing))
+		AssignLabel(lblPrintItemDescription, CStr(Nothing))
+		AssignLabel(lblPartDescription, CStr(Nothing))
 
 		' Text that the host control reports as a known barcode type is rejected before any
 		' lookup.
@@ -106,10 +106,10 @@ Partial Public Class frmMain
 
 			If (_hostControl.GetAIMPartDetailFromPart(PN, CurrentPart)) Then
 
-				AssignLabel(lblDescription, CurrentPart.Description)
-				AddPartNumberPurposeForToTable(_tagManager, CurrentPart.ToPart)
+				AssignLabel(lblPrintItemDescription, CurrentPart.Description)
+				_tagManager.PartNumber = CurrentPart.ToPart
 				' CType to Byte throws if the process code lies outside 0 to 255.
-				AddProcessCodeToTable(_tagManager, CType(CurrentPart.ProcessCode, Byte))
+				_tagManager.ProcessCode = CType(CurrentPart.ProcessCode, Byte)
 				Return True
 
 			Else
@@ -182,27 +182,27 @@ Partial Public Class frmMain
 	End Sub
 
 
-	Private Sub OnPrintClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnPrintClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintStart.Click
 
 		' Run values come from the validated part and the selected barrel size.
-		CurrentRun = PrintRun.Create(CurrentPart.ToPart,
-						 CurrentPart.Description, CType(cboBarrelSize.SelectedItem, NA.Enumerations.BarrelSize))
+		CurrentRun = New PrintRun(CurrentPart.ToPart,
+						 CurrentPart.Description, CInt(txtQty.Text))
 
 		ResetPanel()
 
-		cmdStartRun.Enabled = False
+		btnPrintStart.Enabled = False
 
-		cmdPauseRun.Text = "Pause"
-		cmdPauseRun.Enabled = True
-		cmdPrintLabel.Enabled = True
-		cmdCancelRun.Enabled = True
+		btnPrintPause.Text = "Pause"
+		btnPrintPause.Enabled = True
+		pnlPrintStatus.Enabled = True
+		btnPrintCancel.Enabled = True
 
-		pbPrintProgress.Position = 0
+		ProgressBarControl1.Position = 0
 		' The bar counts labels, e.g. a quantity of 50 runs the bar from 0 to 50.
-		pbPrintProgress.Properties.Maximum = CurrentRun.PrintQuantity
+		ProgressBarControl1.Properties.Maximum = CurrentRun.PrintQuantity
 
-		AssignLabel(txtQuantityToPrint, String.Format("Quantity to print: {0}", CurrentRun.PrintQuantity))
-		AssignLabel(lblPartNumber, CStr(Nothing))
+		AssignLabel(lblPrintingLabels, String.Format("Quantity to print: {0}", CurrentRun.PrintQuantity))
+		AssignLabel(lblLastTagPrinted, CStr(Nothing))
 
 		' Set before SendToPrinter so the level already reads Printing when sending starts.
 		_currentLevel = PrintingLevel.Printing
@@ -215,27 +215,27 @@ Partial Public Class frmMain
 	''' Toggles between Printing and Paused, and resuming sends to the printer again. Nothing
 	''' happens while Stopped.
 	''' </summary>
-	Private Sub OnLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPause.Click
 
 		Select Case _currentLevel
 
 			Case PrintingLevel.Printing
 
 				_currentLevel = PrintingLevel.Paused
-				cmdPauseRun.Text = "Resume"
+				btnPrintPause.Text = "Resume"
 
 			Case PrintingLevel.Paused
 
 				_currentLevel = PrintingLevel.Printing
 				SendToPrinter()
-				cmdPauseRun.Text = "Pause"
+				btnPrintPause.Text = "Pause"
 
 		End Select
 
 	End Sub
 
 
-	Private Sub OnAutoPrintChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnAutoPrintChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCancel.Click
 
 		ApplyPrintingMode(True)
 
@@ -244,24 +244,24 @@ Partial Public Class frmMain
 
 	Private Sub ApplyPrintingMode(ByVal Reset As Boolean)
 
-		_currentLevel = PrintingLevel.Stopped
+		_currentLevel = PrintingLevel.Idle
 
-		cmdCancelRun.Enabled = False
+		btnPrintCancel.Enabled = False
 
 		If (Reset) Then
 
-			cboAIMPartNumber.Text = Nothing
-			AssignLabel(lblDescription, CStr(Nothing))
-			cboBarrelSize.Text = Nothing
+			txtPartNumber.Text = Nothing
+			AssignLabel(lblPrintItemDescription, CStr(Nothing))
+			txtQty.Text = Nothing
 
 		Else
 
 			' Start stays disabled until the form validator reports valid input.
-			cmdStartRun.Enabled = _formValidator.IsValid
+			btnPrintStart.Enabled = _formValidator.IsValid
 
 		End If
 
-		cboAIMPartNumber.Focus()
+		txtPartNumber.Focus()
 
 	End Sub
 
@@ -288,8 +288,8 @@ Partial Public Class frmMain
 
 		End If
 
-		AssignLabel(lblHostConnectionStatus, StatusText)
-		AssignLabel(lblHostConnectionStatus, If(IsConnected, ConnectedColor, DisconnectedColor))
+		AssignLabel(lblCoreStatus, StatusText)
+		AssignLabel(lblCoreStatus, If(IsConnected, ConnectedColor, DisconnectedColor))
 
 	End Sub
 
@@ -306,8 +306,8 @@ Partial Public Class frmMain
 
 		Dim StatusText As String = String.Format("Printer connection: {0}", If(IsConnected, "Connected", "Disconnected"))
 
-		AssignLabel(lblPrinterConnectionStatus, StatusText)
-		AssignLabel(lblPrinterConnectionStatus, If(IsConnected, ConnectedColor, DisconnectedColor))
+		AssignLabel(lblPrinterStatus, StatusText)
+		AssignLabel(lblPrinterStatus, If(IsConnected, ConnectedColor, DisconnectedColor))
 
 	End Sub
 
@@ -325,8 +325,49 @@ Partial Public Class frmMain
 
 		Dim StatusText As String = String.Format("Scanning engine connection: {0}", If(IsConnected, "Connected", "Disconnected"))
 
-		AssignLabel(lblScanEngineStatus, StatusText)
-		AssignLabel(lblScanEngineStatus, If(IsConnected, ConnectedColor, DisconnectedColor))
+		AssignLabel(lblBarcodeStatus, StatusText)
+		AssignLabel(lblBarcodeStatus, If(IsConnected, ConnectedColor, DisconnectedColor))
+
+	End Sub
+
+	Private Sub AssignLabel(ByVal Ctrl As Control, ByVal Text As String)
+
+		Ctrl.Text = Text
+
+	End Sub
+
+
+	Private Sub AssignLabel(ByVal Ctrl As Control, ByVal BackColor As Color)
+
+		Ctrl.BackColor = BackColor
+
+	End Sub
+
+
+	Private Sub FormValidator_ControlValidated(ByVal Ctrl As Control, ByVal IsValid As Boolean)
+
+		btnPrintStart.Enabled = _formValidator.IsValid
+
+	End Sub
+
+
+	''' <summary>
+	''' The printer was not ready after a print request, so the queued label was dropped: the run pauses until the
+	''' operator resumes it.
+	''' </summary>
+	Private Sub OnPrinterUnavailable(ByVal Ctrl As PrinterControl)
+
+		If InvokeRequired Then
+
+			BeginInvoke(New PrinterControl.PrintQueueEmptyDelegate(AddressOf OnPrinterUnavailable), New Object() {Ctrl})
+
+		Else
+
+			_currentLevel = PrintingLevel.Paused
+			btnPrintPause.Text = "Resume"
+			UpdatePrinterStatus()
+
+		End If
 
 	End Sub
 

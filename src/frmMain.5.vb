@@ -25,14 +25,14 @@ Partial Public Class frmMain
             ' Check the database to see if a record already exists.
             Dim pl As RFIDPrintLogRecord = dbLog.PrintLog.ByEPC(epc)
             If pl Is Nothing Then
-                Log(LogLevel.Warn, "The print log for EPC '{0}' returned null", epc)
+                Log.Message(LogLevel.Warning, "The print log for EPC '{0}' returned null", epc)
                 ' A missing record becomes an empty one, so the logging and status check below
                 ' never meet Nothing.
                 pl = New RFIDPrintLogRecord()
             End If
 
             'Write a log entry.
-            Log(LogLevel.Info, "The print log for EPC '{0}' returned {1}.", Newtonsoft.Json.JsonConvert.SerializeObject(pl))
+            Log.Message(LogLevel.Info, "The print log for EPC '{0}' returned {1}.", epc, Newtonsoft.Json.JsonConvert.SerializeObject(pl))
 
             ' If the database contained the specified EPC and it's status is new, process the printing.
             If (pl IsNot Nothing) And (pl.RFIDStatus = RFIDPrintLogStatus.[New].ToString) Then
@@ -40,10 +40,10 @@ Partial Public Class frmMain
                 CurrentRun.PrintedQty += 1
 
                 ' Update the user interface with the current count.
-                ProgressTracker.SetBatchingQuantities(Me, CurrentRun.PrintedQty)
+                ProgressBarControl1.Position = CurrentRun.PrintedQty
 
                 ' Restores black after an earlier red error message.
-                lblMessage.ForeColor = Color.Black
+                lblPrintStatus.ForeColor = Color.Black
 
                 'Send tag id to the broker and check for item and material.
                 Dim t As AIM128 = GalaxyTrackWcfClient.ServiceInstance.ObservationSubmit(pl.Data)
@@ -59,17 +59,17 @@ Partial Public Class frmMain
                 End If
 
                 ' If the run is complete, we're done with processing.
-                If CurrentRun.Complete Then
+                If CurrentRun.IsDone() Then
 
                     ' Change the printing level to indicate that between prints, the operator must hit
                     ' the print button.
-                    _currentLevel = PrintingLevel.Normal
+                    _currentLevel = PrintingLevel.PrintComplete
 
-                    lblMessage.ForeColor = Color.Black
+                    lblPrintStatus.ForeColor = Color.Black
 
                     ' Allow editing and printing.
-                    btnEdit.Enabled = True
-                    btnPrint.Enabled = True
+                    Panel2.Enabled = True
+                    btnPrintStart.Enabled = True
 
                     ' At level Normal, any panel button hides the panel and turns printing mode
                     ' off.
@@ -84,20 +84,20 @@ Partial Public Class frmMain
                 End If
 
                 ' Show the number of the next label.
-                lblProgress.Text = String.Format("Printing Label {0} Of {1}", CurrentRun.PrintedQty + 1, CurrentRun.PrintQuantity)
+                lblPrintingLabels.Text = String.Format("Printing Label {0} Of {1}", CurrentRun.PrintedQty + 1, CurrentRun.PrintQuantity)
 
                 ' In continuous printing, send the next label right away.
-                If _currentLevel = PrintingLevel.Continuous Then
+                If _currentLevel = PrintingLevel.Printing Then
                     SendToPrinter()
                     Return
                 End If
             Else
 
                 'Set the printing level to look for RFID input.
-                _currentLevel = PrintingLevel.EpcLookup
+                _currentLevel = PrintingLevel.EncodingFailed
 
                 ' A record that is missing or not New ends up here.
-                lblMessage.ForeColor = Color.Red
+                lblPrintStatus.ForeColor = Color.Red
 
                 ' Only OK is shown, and at level EpcLookup it switches to Continuous and sends the
                 ' next label as the retry.
@@ -111,13 +111,13 @@ Partial Public Class frmMain
         Else
 
             'Set the printing level to look for RFID input.
-            _currentLevel = PrintingLevel.EpcLookup
+            _currentLevel = PrintingLevel.EncodingFailed
 
-            lblMessage.ForeColor = Color.Red
+            lblPrintStatus.ForeColor = Color.Red
 
             ' Disable editing and printing.
-            btnEdit.Enabled = False
-            btnPrint.Enabled = False
+            Panel2.Enabled = False
+            btnPrintStart.Enabled = False
 
             ' Reached when addNewLine is False or the EPC length differs from the setting.
             ConfigureMessage($"Next Label Requires RFID Input",
@@ -133,14 +133,16 @@ Partial Public Class frmMain
 	''' </summary>
 	Private Sub SendToPrinter()
 
-		Dim template As String = _tagManager.LabelFormat.Template
+		Dim template As String = PartLabel.LabelFormat
 		' Line endings are normalised and tabs stripped before field substitution. The debug log
 		' shows this template, and the info log shows the filled ZPL.
 		template = template.Replace(vbCrLf, vbLf)
 		template = template.Replace(vbTab, "")
-		Dim zpl As String = ZplEngine.ParseFieldData(template, CurrentRun)
-		Log(LogLevel.Debug, $"ZPL:{vbCrLf}{template}")
-		Log(LogLevel.Info, $"Sending ZPL to printer: {zpl}")
+		Dim tagId As String = _tagManager.GetNextTag().ToString()
+		dbLog.PrintLog.Add(tagId)
+		Dim zpl As String = PartLabel.BuildLabelFormatAsString(tagId, CurrentRun)
+		Log.Message(LogLevel.Debug, $"ZPL:{vbCrLf}{template}")
+		Log.Message(LogLevel.Info, $"Sending ZPL to printer: {zpl}")
 
 		_printerControl.SendZplObject(zpl)
 
@@ -162,15 +164,15 @@ Partial Public Class frmMain
 		_messageOptions = options
 		' LoadPanel reads the fields, so they must be set first.
 		LoadPanel()
-		pnlMessage.BringToFront()
-		pnlMessage.Visible = True
+		pnlPrintStatusNotification.BringToFront()
+		pnlPrintStatusNotification.Visible = True
 	End Sub
 
 	''' <summary>
 	''' Hides the message panel.
 	''' </summary>
 	Private Sub ResetPanel()
-		pnlMessage.Visible = False
+		pnlPrintStatusNotification.Visible = False
 	End Sub
 
 	''' <summary>
@@ -178,40 +180,40 @@ Partial Public Class frmMain
 	''' </summary>
 	Protected Sub LoadPanel()
 		lblIcon.ImageIndex = GetIconCode(_messageIcon)
-		lblMessage.Text = _lastPrintedTag
-		lblMessage.TextAlign = ToContentAlignment(_messageOptions)
+		lblPrintStatus.Text = _lastPrintedTag
+		lblPrintStatus.TextAlign = ToContentAlignment(_messageOptions)
 		ArrangeButtons(_messageButtons, _messageDefaultButton)
 	End Sub
 
-	Private Sub OnActionButtonClick(sender As Object, e As EventArgs)
+	Private Sub OnActionButtonClick(sender As Object, e As EventArgs) Handles btnPrintStatusOK.Click, btnPrintStatusCancel.Click, btnPrintStatusResume.Click
 		' The sender must be a SimpleButton whose DialogResult was set by ArrangeButtons.
 		Dim result As DialogResult = DirectCast(sender, SimpleButton).DialogResult
 		Dim level As PrintingLevel = _currentLevel
 		Select Case level
-			Case PrintingLevel.EpcLookup
+			Case PrintingLevel.EncodingFailed
 				If result = DialogResult.Cancel Then
 					ApplyPrintingMode(False)
 					ResetPanel()
 				ElseIf result = DialogResult.OK Then
-					_currentLevel = PrintingLevel.Continuous
-					btnEdit.Enabled = False
-					btnPrint.Enabled = False
+					_currentLevel = PrintingLevel.Printing
+					Panel2.Enabled = False
+					btnPrintStart.Enabled = False
 					SendToPrinter()
 					ResetPanel()
 				End If
 			' Behaves exactly like EpcLookup: OK continues printing, Cancel leaves printing mode.
-			Case PrintingLevel.Continuous
+			Case PrintingLevel.Printing
 				If result = DialogResult.Cancel Then
 					ApplyPrintingMode(False)
 					ResetPanel()
 				ElseIf result = DialogResult.OK Then
-					_currentLevel = PrintingLevel.Continuous
-					btnEdit.Enabled = False
-					btnPrint.Enabled = False
+					_currentLevel = PrintingLevel.Printing
+					Panel2.Enabled = False
+					btnPrintStart.Enabled = False
 					SendToPrinter()
 					ResetPanel()
 				End If
-			Case PrintingLevel.Normal
+			Case PrintingLevel.PrintComplete
 				ResetPanel()
 				ApplyPrintingMode(False)
 		End Select
@@ -221,7 +223,7 @@ Partial Public Class frmMain
 	''' Shows one action button per result of the message buttons and focuses the default one.
 	''' </summary>
 	Private Sub ArrangeButtons(buttons As MessageBoxButtons, defaultButton As MessageBoxDefaultButton)
-		Dim allButtons As SimpleButton() = {btnAction1, btnAction2, btnAction3}
+		Dim allButtons As SimpleButton() = {btnPrintStatusOK, btnPrintStatusCancel, btnPrintStatusResume}
 		Dim results As List(Of DialogResult)
 		Dim defaultIndex, offset As Integer
 		For Each button As SimpleButton In allButtons

@@ -129,15 +129,19 @@ Partial Public Class frmMain
 
 	End Sub
 
-	Private Sub ShowMenuAtButton(ByVal sender As Object, ByVal e As EventArgs)
-		ctxAimHead.Show(btnAimHead.PointToScreen(New Point(0, btnAimHead.Height)), ToolStripDropDownDirection.BelowRight)
+	Private Sub ShowMenuAtButton(ByVal sender As Object, ByVal e As EventArgs) Handles btnMenu.Click
+		cmsMenu.Show(btnMenu.PointToScreen(New Point(0, btnMenu.Height)), ToolStripDropDownDirection.BelowRight)
 	End Sub
 
-	Private Sub OnMainFormShown(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub OnMainFormShown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
 		Me.Activate()
 	End Sub
 
-	Private Sub ShowOptionsDialog(ByVal sender As Object, ByVal e As EventArgs)
+	Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click
+		Close()
+	End Sub
+
+	Private Sub ShowOptionsDialog(ByVal sender As Object, ByVal e As EventArgs) Handles mnuOptions.Click
 
 		Dim cancelled As Boolean = False
 		Dim request = CheckPasswordEntry(App.Configuration.AdminPassword, cancelled)

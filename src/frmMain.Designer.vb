@@ -98,6 +98,40 @@ Partial Class frmMain
         Me.mnuTopHelpOnline = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuTopHelpAbout = New System.Windows.Forms.ToolStripMenuItem()
         Me.msiMain = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ilIcons = New System.Windows.Forms.ImageList(Me._components)
+        Me.ppLoading = New DevExpress.XtraWaitForm.ProgressPanel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtPartNumber = New System.Windows.Forms.TextBox()
+        Me.lblPrintItemDescription = New System.Windows.Forms.Label()
+        Me.lblPartDescription = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtQty = New System.Windows.Forms.TextBox()
+        Me.btnPrintStart = New DevExpress.XtraEditors.SimpleButton()
+        Me.pnlPrintStatus = New System.Windows.Forms.Panel()
+        Me.lblPrintingLabels = New System.Windows.Forms.Label()
+        Me.ProgressBarControl1 = New DevExpress.XtraEditors.ProgressBarControl()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.lblLastTagPrinted = New System.Windows.Forms.Label()
+        Me.btnPrintPause = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnPrintCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.pnlPrintStatusNotification = New System.Windows.Forms.Panel()
+        Me.lblIcon = New System.Windows.Forms.Label()
+        Me.lblPrintStatus = New System.Windows.Forms.Label()
+        Me.btnPrintStatusOK = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnPrintStatusCancel = New DevExpress.XtraEditors.SimpleButton()
+        Me.btnPrintStatusResume = New DevExpress.XtraEditors.SimpleButton()
+        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.lblCoreStatus = New System.Windows.Forms.Label()
+        Me.lblPrinterStatus = New System.Windows.Forms.Label()
+        Me.lblBarcodeStatus = New System.Windows.Forms.Label()
+        Me.lblVersion = New System.Windows.Forms.Label()
+        Me.btnMenu = New System.Windows.Forms.Button()
+        Me.cmsMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.mnuOptions = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuSep1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.bgwRetrieveRFIDTable = New System.ComponentModel.BackgroundWorker()
         Me.pnlCurrentUserPermissions.SuspendLayout()
         Me.pnlElapsedTimeOuter.SuspendLayout()
         Me.pnlElapsedTimeMiddle.SuspendLayout()
@@ -154,6 +188,11 @@ Partial Class frmMain
         Me.pnlLoginHelper.SuspendLayout()
         Me.tlgrfLogin.SuspendLayout()
         Me.mnuTop.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.pnlPrintStatus.SuspendLayout()
+        Me.pnlPrintStatusNotification.SuspendLayout()
+        Me.TableLayoutPanel1.SuspendLayout()
+        Me.cmsMenu.SuspendLayout()
         Me.SuspendLayout()
         'tmrProgress
         Me.tmrProgress.Interval = 250
@@ -266,6 +305,7 @@ Partial Class frmMain
         Me.tlgrfMain.TabIndex = 0
         'pnlHeader
         Me.pnlHeader.Controls.Add(Me.btnCurrentUserEdit)
+        Me.pnlHeader.Controls.Add(Me.btnMenu)
         Me.pnlHeader.Dock = System.Windows.Forms.DockStyle.Top
         Me.pnlHeader.Location = New System.Drawing.Point(21, 68)
         Me.pnlHeader.Margin = New System.Windows.Forms.Padding(3, 3, 3, 20)
@@ -285,11 +325,19 @@ Partial Class frmMain
         Me.tlgrfScreenContainer.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle())
         Me.tlgrfScreenContainer.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.tlgrfScreenContainer.Controls.Add(Me.tlgrfCell, 0, 0)
+        Me.tlgrfScreenContainer.Controls.Add(Me.Panel2, 1, 0)
+        Me.tlgrfScreenContainer.Controls.Add(Me.pnlPrintStatus, 1, 1)
+        Me.tlgrfScreenContainer.Controls.Add(Me.pnlPrintStatusNotification, 1, 2)
+        Me.tlgrfScreenContainer.Controls.Add(Me.TableLayoutPanel1, 1, 3)
         Me.tlgrfScreenContainer.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tlgrfScreenContainer.Location = New System.Drawing.Point(0, 0)
         Me.tlgrfScreenContainer.Name = "tlgrfScreenContainer"
         Me.tlgrfScreenContainer.RowCount = 1
+        Me.tlgrfScreenContainer.RowCount = 4
         Me.tlgrfScreenContainer.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.tlgrfScreenContainer.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 140.0!))
+        Me.tlgrfScreenContainer.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 110.0!))
+        Me.tlgrfScreenContainer.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 100.0!))
         Me.tlgrfScreenContainer.Size = New System.Drawing.Size(970, 586)
         Me.tlgrfScreenContainer.TabIndex = 0
         'tmrClock
@@ -308,6 +356,7 @@ Partial Class frmMain
         Me.tlgrfCell.RowCount = 2
         Me.tlgrfCell.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.tlgrfCell.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.tlgrfScreenContainer.SetRowSpan(Me.tlgrfCell, 4)
         Me.tlgrfCell.Size = New System.Drawing.Size(486, 586)
         Me.tlgrfCell.TabIndex = 0
         'pnlControls
@@ -1010,10 +1059,258 @@ Partial Class frmMain
         'msiMain
         Me.msiMain.Name = "msiMain"
         Me.msiMain.Size = New System.Drawing.Size(12, 20)
+        'ilIcons
+        Me.ilIcons.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
+        Me.ilIcons.ImageSize = New System.Drawing.Size(32, 32)
+        Me.ilIcons.TransparentColor = System.Drawing.Color.Transparent
+        Me.ilIcons.Images.Add(System.Drawing.SystemIcons.Information.ToBitmap())
+        Me.ilIcons.Images.Add(System.Drawing.SystemIcons.Error.ToBitmap())
+        Me.ilIcons.Images.Add(System.Drawing.SystemIcons.Warning.ToBitmap())
+        Me.ilIcons.Images.Add(System.Drawing.SystemIcons.Question.ToBitmap())
+        'ppLoading
+        Me.ppLoading.Location = New System.Drawing.Point(383, 331)
+        Me.ppLoading.Name = "ppLoading"
+        Me.ppLoading.Size = New System.Drawing.Size(246, 66)
+        Me.ppLoading.TabIndex = 2
+        Me.ppLoading.Visible = False
+        'Panel2
+        Me.Panel2.Controls.Add(Me.Label1)
+        Me.Panel2.Controls.Add(Me.txtPartNumber)
+        Me.Panel2.Controls.Add(Me.lblPrintItemDescription)
+        Me.Panel2.Controls.Add(Me.lblPartDescription)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.txtQty)
+        Me.Panel2.Controls.Add(Me.btnPrintStart)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(489, 3)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(478, 230)
+        Me.Panel2.TabIndex = 1
+        'Label1
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.Label1.Location = New System.Drawing.Point(10, 8)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(85, 19)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Part Number"
+        'txtPartNumber
+        Me.txtPartNumber.Font = New System.Drawing.Font("Segoe UI", 14.0!)
+        Me.txtPartNumber.Location = New System.Drawing.Point(10, 30)
+        Me.txtPartNumber.Name = "txtPartNumber"
+        Me.txtPartNumber.Size = New System.Drawing.Size(300, 32)
+        Me.txtPartNumber.TabIndex = 1
+        'lblPrintItemDescription
+        Me.lblPrintItemDescription.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.lblPrintItemDescription.Location = New System.Drawing.Point(10, 68)
+        Me.lblPrintItemDescription.Name = "lblPrintItemDescription"
+        Me.lblPrintItemDescription.Size = New System.Drawing.Size(410, 20)
+        Me.lblPrintItemDescription.TabIndex = 2
+        Me.lblPrintItemDescription.Text = ""
+        'lblPartDescription
+        Me.lblPartDescription.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.lblPartDescription.Location = New System.Drawing.Point(10, 90)
+        Me.lblPartDescription.Name = "lblPartDescription"
+        Me.lblPartDescription.Size = New System.Drawing.Size(410, 20)
+        Me.lblPartDescription.TabIndex = 3
+        Me.lblPartDescription.Text = ""
+        'Label2
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.Label2.Location = New System.Drawing.Point(10, 118)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(61, 19)
+        Me.Label2.TabIndex = 4
+        Me.Label2.Text = "Quantity"
+        'txtQty
+        Me.txtQty.Font = New System.Drawing.Font("Segoe UI", 14.0!)
+        Me.txtQty.Location = New System.Drawing.Point(10, 140)
+        Me.txtQty.Name = "txtQty"
+        Me.txtQty.Size = New System.Drawing.Size(120, 32)
+        Me.txtQty.TabIndex = 5
+        'btnPrintStart
+        Me.btnPrintStart.Enabled = False
+        Me.btnPrintStart.Font = New System.Drawing.Font("Segoe UI", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.btnPrintStart.Location = New System.Drawing.Point(300, 180)
+        Me.btnPrintStart.Name = "btnPrintStart"
+        Me.btnPrintStart.Size = New System.Drawing.Size(120, 40)
+        Me.btnPrintStart.TabIndex = 6
+        Me.btnPrintStart.Text = "Print"
+        'pnlPrintStatus
+        Me.pnlPrintStatus.Controls.Add(Me.lblPrintingLabels)
+        Me.pnlPrintStatus.Controls.Add(Me.ProgressBarControl1)
+        Me.pnlPrintStatus.Controls.Add(Me.Label5)
+        Me.pnlPrintStatus.Controls.Add(Me.lblLastTagPrinted)
+        Me.pnlPrintStatus.Controls.Add(Me.btnPrintPause)
+        Me.pnlPrintStatus.Controls.Add(Me.btnPrintCancel)
+        Me.pnlPrintStatus.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlPrintStatus.Enabled = False
+        Me.pnlPrintStatus.Location = New System.Drawing.Point(489, 239)
+        Me.pnlPrintStatus.Name = "pnlPrintStatus"
+        Me.pnlPrintStatus.Size = New System.Drawing.Size(478, 134)
+        Me.pnlPrintStatus.TabIndex = 2
+        'lblPrintingLabels
+        Me.lblPrintingLabels.AutoSize = True
+        Me.lblPrintingLabels.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.lblPrintingLabels.Location = New System.Drawing.Point(10, 8)
+        Me.lblPrintingLabels.Name = "lblPrintingLabels"
+        Me.lblPrintingLabels.Size = New System.Drawing.Size(128, 19)
+        Me.lblPrintingLabels.TabIndex = 0
+        Me.lblPrintingLabels.Text = "Quantity to print: 0"
+        'ProgressBarControl1
+        Me.ProgressBarControl1.Location = New System.Drawing.Point(10, 32)
+        Me.ProgressBarControl1.Name = "ProgressBarControl1"
+        Me.ProgressBarControl1.Size = New System.Drawing.Size(410, 24)
+        Me.ProgressBarControl1.TabIndex = 1
+        'Label5
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(10, 66)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(86, 13)
+        Me.Label5.TabIndex = 2
+        Me.Label5.Text = "Last tag printed:"
+        'lblLastTagPrinted
+        Me.lblLastTagPrinted.Location = New System.Drawing.Point(105, 66)
+        Me.lblLastTagPrinted.Name = "lblLastTagPrinted"
+        Me.lblLastTagPrinted.Size = New System.Drawing.Size(315, 13)
+        Me.lblLastTagPrinted.TabIndex = 3
+        Me.lblLastTagPrinted.Text = ""
+        'btnPrintPause
+        Me.btnPrintPause.Enabled = False
+        Me.btnPrintPause.Location = New System.Drawing.Point(220, 92)
+        Me.btnPrintPause.Name = "btnPrintPause"
+        Me.btnPrintPause.Size = New System.Drawing.Size(95, 30)
+        Me.btnPrintPause.TabIndex = 4
+        Me.btnPrintPause.Text = "Pause"
+        'btnPrintCancel
+        Me.btnPrintCancel.Enabled = False
+        Me.btnPrintCancel.Location = New System.Drawing.Point(325, 92)
+        Me.btnPrintCancel.Name = "btnPrintCancel"
+        Me.btnPrintCancel.Size = New System.Drawing.Size(95, 30)
+        Me.btnPrintCancel.TabIndex = 5
+        Me.btnPrintCancel.Text = "Cancel"
+        'pnlPrintStatusNotification
+        Me.pnlPrintStatusNotification.Controls.Add(Me.lblIcon)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.lblPrintStatus)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.btnPrintStatusOK)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.btnPrintStatusCancel)
+        Me.pnlPrintStatusNotification.Controls.Add(Me.btnPrintStatusResume)
+        Me.pnlPrintStatusNotification.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlPrintStatusNotification.Location = New System.Drawing.Point(489, 379)
+        Me.pnlPrintStatusNotification.Name = "pnlPrintStatusNotification"
+        Me.pnlPrintStatusNotification.Size = New System.Drawing.Size(478, 104)
+        Me.pnlPrintStatusNotification.TabIndex = 3
+        Me.pnlPrintStatusNotification.Visible = False
+        'lblIcon
+        Me.lblIcon.ImageAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblIcon.ImageList = Me.ilIcons
+        Me.lblIcon.Location = New System.Drawing.Point(10, 8)
+        Me.lblIcon.Name = "lblIcon"
+        Me.lblIcon.Size = New System.Drawing.Size(48, 48)
+        Me.lblIcon.TabIndex = 0
+        'lblPrintStatus
+        Me.lblPrintStatus.Font = New System.Drawing.Font("Segoe UI", 9.75!)
+        Me.lblPrintStatus.Location = New System.Drawing.Point(64, 8)
+        Me.lblPrintStatus.Name = "lblPrintStatus"
+        Me.lblPrintStatus.Size = New System.Drawing.Size(366, 48)
+        Me.lblPrintStatus.TabIndex = 1
+        Me.lblPrintStatus.Text = ""
+        Me.lblPrintStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        'btnPrintStatusOK
+        Me.btnPrintStatusOK.Location = New System.Drawing.Point(190, 66)
+        Me.btnPrintStatusOK.Name = "btnPrintStatusOK"
+        Me.btnPrintStatusOK.Size = New System.Drawing.Size(75, 28)
+        Me.btnPrintStatusOK.TabIndex = 2
+        Me.btnPrintStatusOK.Text = "OK"
+        'btnPrintStatusCancel
+        Me.btnPrintStatusCancel.Location = New System.Drawing.Point(270, 66)
+        Me.btnPrintStatusCancel.Name = "btnPrintStatusCancel"
+        Me.btnPrintStatusCancel.Size = New System.Drawing.Size(75, 28)
+        Me.btnPrintStatusCancel.TabIndex = 3
+        Me.btnPrintStatusCancel.Text = "Cancel"
+        'btnPrintStatusResume
+        Me.btnPrintStatusResume.Location = New System.Drawing.Point(350, 66)
+        Me.btnPrintStatusResume.Name = "btnPrintStatusResume"
+        Me.btnPrintStatusResume.Size = New System.Drawing.Size(75, 28)
+        Me.btnPrintStatusResume.TabIndex = 4
+        Me.btnPrintStatusResume.Text = "Resume"
+        'TableLayoutPanel1
+        Me.TableLayoutPanel1.ColumnCount = 1
+        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanel1.Controls.Add(Me.lblCoreStatus, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblPrinterStatus, 0, 1)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblBarcodeStatus, 0, 2)
+        Me.TableLayoutPanel1.Controls.Add(Me.lblVersion, 0, 3)
+        Me.TableLayoutPanel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TableLayoutPanel1.Location = New System.Drawing.Point(489, 489)
+        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
+        Me.TableLayoutPanel1.RowCount = 4
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle())
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(478, 94)
+        Me.TableLayoutPanel1.TabIndex = 4
+        'lblCoreStatus
+        Me.lblCoreStatus.AutoSize = True
+        Me.lblCoreStatus.Location = New System.Drawing.Point(3, 3)
+        Me.lblCoreStatus.Margin = New System.Windows.Forms.Padding(3)
+        Me.lblCoreStatus.Name = "lblCoreStatus"
+        Me.lblCoreStatus.Size = New System.Drawing.Size(85, 13)
+        Me.lblCoreStatus.TabIndex = 0
+        Me.lblCoreStatus.Text = "Host connection:"
+        'lblPrinterStatus
+        Me.lblPrinterStatus.AutoSize = True
+        Me.lblPrinterStatus.Location = New System.Drawing.Point(3, 22)
+        Me.lblPrinterStatus.Margin = New System.Windows.Forms.Padding(3)
+        Me.lblPrinterStatus.Name = "lblPrinterStatus"
+        Me.lblPrinterStatus.Size = New System.Drawing.Size(96, 13)
+        Me.lblPrinterStatus.TabIndex = 1
+        Me.lblPrinterStatus.Text = "Printer connection:"
+        'lblBarcodeStatus
+        Me.lblBarcodeStatus.AutoSize = True
+        Me.lblBarcodeStatus.Location = New System.Drawing.Point(3, 41)
+        Me.lblBarcodeStatus.Margin = New System.Windows.Forms.Padding(3)
+        Me.lblBarcodeStatus.Name = "lblBarcodeStatus"
+        Me.lblBarcodeStatus.Size = New System.Drawing.Size(141, 13)
+        Me.lblBarcodeStatus.TabIndex = 2
+        Me.lblBarcodeStatus.Text = "Scanning engine connection:"
+        'lblVersion
+        Me.lblVersion.AutoSize = True
+        Me.lblVersion.Location = New System.Drawing.Point(3, 60)
+        Me.lblVersion.Margin = New System.Windows.Forms.Padding(3)
+        Me.lblVersion.Name = "lblVersion"
+        Me.lblVersion.Size = New System.Drawing.Size(42, 13)
+        Me.lblVersion.TabIndex = 3
+        Me.lblVersion.Text = "Version"
+        'btnMenu
+        Me.btnMenu.Dock = System.Windows.Forms.DockStyle.Left
+        Me.btnMenu.Location = New System.Drawing.Point(0, 0)
+        Me.btnMenu.Name = "btnMenu"
+        Me.btnMenu.Size = New System.Drawing.Size(75, 25)
+        Me.btnMenu.TabIndex = 0
+        Me.btnMenu.Text = "Menu"
+        Me.btnMenu.UseVisualStyleBackColor = True
+        'cmsMenu
+        Me.cmsMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuOptions, Me.mnuSep1, Me.mnuExit})
+        Me.cmsMenu.Name = "cmsMenu"
+        Me.cmsMenu.Size = New System.Drawing.Size(126, 54)
+        'mnuOptions
+        Me.mnuOptions.Name = "mnuOptions"
+        Me.mnuOptions.Size = New System.Drawing.Size(125, 22)
+        Me.mnuOptions.Text = "Options..."
+        'mnuSep1
+        Me.mnuSep1.Name = "mnuSep1"
+        Me.mnuSep1.Size = New System.Drawing.Size(122, 6)
+        'mnuExit
+        Me.mnuExit.Name = "mnuExit"
+        Me.mnuExit.Size = New System.Drawing.Size(125, 22)
+        Me.mnuExit.Text = "Exit"
         'frmMain
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1012, 729)
+        Me.Controls.Add(Me.ppLoading)
         Me.Controls.Add(Me.tlgrfMain)
         Me.Controls.Add(Me.mnuTop)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -1081,9 +1378,110 @@ Partial Class frmMain
         Me.tlgrfLogin.ResumeLayout(False)
         Me.mnuTop.ResumeLayout(False)
         Me.mnuTop.PerformLayout()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.pnlPrintStatus.ResumeLayout(False)
+        Me.pnlPrintStatus.PerformLayout()
+        Me.pnlPrintStatusNotification.ResumeLayout(False)
+        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.TableLayoutPanel1.PerformLayout()
+        Me.cmsMenu.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents tmrProgress As System.Windows.Forms.Timer
+    Friend WithEvents imgOperations As System.Windows.Forms.ImageList
+    Friend WithEvents pnlCurrentUserPermissions As System.Windows.Forms.Panel
+    Friend WithEvents btnRegisterNotification As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents lblCurrentUserPermissions As System.Windows.Forms.Label
+    Friend WithEvents btnCurrentUserEdit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlElapsedTimeOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlElapsedTimeMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlElapsedTimeInner As System.Windows.Forms.Panel
+    Friend WithEvents lblElapsedTime As System.Windows.Forms.Label
+    Friend WithEvents tmrSync As System.Windows.Forms.Timer
+    Friend WithEvents tmrPoll As System.Windows.Forms.Timer
+    Friend WithEvents tlgrfMain As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnlHeader As System.Windows.Forms.Panel
+    Friend WithEvents pnlContainer As System.Windows.Forms.Panel
+    Friend WithEvents tlgrfScreenContainer As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents tmrClock As System.Windows.Forms.Timer
+    Friend WithEvents tmrHeartbeat As System.Windows.Forms.Timer
+    Friend WithEvents bwCurrentStateSetEndorsement As System.ComponentModel.BackgroundWorker
+    Friend WithEvents tlgrfCell As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnlControls As System.Windows.Forms.Panel
+    Friend WithEvents btnPrinterOpenDialog As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents btnSkipChangePrinter As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlLabelSpecificationOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlLabelSpecificationMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlLabelSpecificationInner As System.Windows.Forms.Panel
+    Friend WithEvents pbLabelSpecification As System.Windows.Forms.PictureBox
+    Friend WithEvents lblLabelSpecification As System.Windows.Forms.Label
+    Friend WithEvents lblTransactionID As System.Windows.Forms.Label
+    Friend WithEvents pnlTransactionIDOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlTransactionIDMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlTransactionIDInner As System.Windows.Forms.Panel
+    Friend WithEvents pbTransactionID As System.Windows.Forms.PictureBox
+    Friend WithEvents txtTransactionID As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents pnlUnitOfMeasureOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlUnitOfMeasureMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlUnitOfMeasureInner As System.Windows.Forms.Panel
+    Friend WithEvents pbUnitOfMeasure As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlPackUnitOfMeasure As System.Windows.Forms.Panel
+    Friend WithEvents lblUnitOfMeasure As System.Windows.Forms.Label
+    Friend WithEvents pnlResultDisplayOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlResultDisplayMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlResultDisplayInner As System.Windows.Forms.Panel
+    Friend WithEvents tabResult As System.Windows.Forms.TabControl
+    Friend WithEvents tabResultTextual As System.Windows.Forms.TabPage
+    Friend WithEvents txtResultTextual As DevExpress.XtraEditors.MemoEdit
+    Friend WithEvents tabResultGraphical As System.Windows.Forms.TabPage
+    Friend WithEvents pbResult As System.Windows.Forms.PictureBox
+    Friend WithEvents lblResult As System.Windows.Forms.Label
+    Friend WithEvents pnlQuantitySpecificationOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlQuantitySpecificationMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlQuantitySpecificationInner As System.Windows.Forms.Panel
+    Friend WithEvents pnlQuantitySpecificationHelper As System.Windows.Forms.Panel
+    Friend WithEvents tlgrfQuantitySpecification As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ltbxQuantity As GalaxyTrack.AIM.LabelPrinter.NtxLabeledTextBox
+    Friend WithEvents lbxPart As DevExpress.XtraEditors.ListBoxControl
+    Friend WithEvents pnlEmployeeSelectorOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlEmployeeSelectorMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlEmployeeSelectorInner As System.Windows.Forms.Panel
+    Friend WithEvents pnlEmployeeSelectorHelper As System.Windows.Forms.Panel
+    Friend WithEvents tlgrfEmployeeSelector As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ltbxEPCISEmployeeID As GalaxyTrack.AIM.LabelPrinter.NtxLabeledTextBox
+    Friend WithEvents btnPrinterCloseDialog As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pbProcessSpecification As System.Windows.Forms.PictureBox
+    Friend WithEvents ttMain As System.Windows.Forms.ToolTip
+    Friend WithEvents picProgress As System.Windows.Forms.PictureBox
+    Friend WithEvents btnCurrentUserCancel As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlCurrentUserDetails As System.Windows.Forms.Panel
+    Friend WithEvents lblCurrentUserDetails As System.Windows.Forms.Label
+    Friend WithEvents pnlProgress As System.Windows.Forms.Panel
+    Friend WithEvents btnCurrentUserLogout As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents pnlElapsedTime As System.Windows.Forms.Panel
+    Friend WithEvents pnlCurrentUserEditor As System.Windows.Forms.Panel
+    Friend WithEvents tlgrfCurrentUserEditor As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents pnlCurrentUserFlags As System.Windows.Forms.Panel
+    Friend WithEvents pnlCurrentUserLDAPInfo As System.Windows.Forms.Panel
+    Friend WithEvents pnlLoginOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlLoginMiddle As System.Windows.Forms.Panel
+    Friend WithEvents pnlLoginInner As System.Windows.Forms.Panel
+    Friend WithEvents pnlLoginHelper As System.Windows.Forms.Panel
+    Friend WithEvents tlgrfLogin As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ltbxLogin As GalaxyTrack.AIM.LabelPrinter.NtxLabeledTextBox
+    Friend WithEvents mnuTop As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuTopTools As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopToolsCurrentUserInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopToolsCurrentUserLogin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopToolsCurrentUserLogout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopToolsCurrentUserSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopHelpOnline As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTopHelpAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents msiMain As System.Windows.Forms.ToolStripMenuItem
 
 End Class

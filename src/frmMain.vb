@@ -111,7 +111,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' A new form starts at element level until something else sets it.
     ''' </summary>
-    Private _currentLevel As PrintingLevel = PrintingLevel.element
+    Private _currentLevel As PrintingLevel = PrintingLevel.Idle
     Private _runMode As RunModes
 
     Private _isPrinting As Boolean
