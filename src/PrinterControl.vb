@@ -102,7 +102,7 @@ Public Class PrinterControl
     Private Sub Work(Cancel As CancellationToken)
         Do Until Cancel.IsCancellationRequested
             Dim Zpl As String = Nothing
-            If Not Labels.TryTake(Zpl, 1000) Then
+            If Not Labels.TryTake(Zpl, 500) Then
                 If CommsEnabled AndAlso Not Comm.IsConnected Then TryConnect()
                 Continue Do
             End If

@@ -7,7 +7,7 @@ Public Class frmEnterPassword
     Friend WithEvents btnCancel As New Button With {.Text = "Cancel", .Location = New Point(197, 64), .DialogResult = DialogResult.Cancel}
 
     Public Sub New()
-        Text = "Administrator"
+        Text = "Enter Password"
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterParent
         MaximizeBox = False
