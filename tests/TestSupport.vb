@@ -83,21 +83,23 @@ Public Module UI
     End Function
 
     ''' <summary>
-    ''' Answers the modal windows that the code under test opens, in order: each answer runs once, on the first
-    ''' visible window whose title it names. Returns the titles answered.
+    ''' Runs the action while answering the modal windows it opens: each answer runs once, on a visible window
+    ''' whose title it names. Returns the titles answered, in order.
     ''' </summary>
     Public Function AnswerDialogs(Action As Action, ParamArray Answers() As Tuple(Of String, Action(Of Form))) As List(Of String)
-        Dim Pending As New Queue(Of Tuple(Of String, Action(Of Form)))(Answers)
+        Dim Pending As New List(Of Tuple(Of String, Action(Of Form)))(Answers)
         Dim Answered As New List(Of String)
         Using Poll As New System.Windows.Forms.Timer With {.Interval = 50}
             AddHandler Poll.Tick,
                 Sub()
-                    If Pending.Count = 0 Then Return
-                    Dim Dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = Pending.Peek().Item1)
-                    If Dialog Is Nothing Then Return
-                    Dim Answer = Pending.Dequeue()
-                    Answered.Add(Answer.Item1)
-                    Answer.Item2.Invoke(Dialog)
+                    For Each Dialog In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).ToList()
+                        Dim Match = Pending.FirstOrDefault(Function(a) a.Item1 = Dialog.Text)
+                        If Match Is Nothing Then Continue For
+                        Pending.Remove(Match)
+                        Answered.Add(Match.Item1)
+                        Match.Item2.Invoke(Dialog)
+                        Return
+                    Next
                 End Sub
             Poll.Start()
             Action()

@@ -57,7 +57,7 @@ Namespace App
         ''' <summary>Reads the settings file; settings it does not hold keep their values.</summary>
         Public Shared Sub Load()
             If Not File.Exists(FileName) Then Return
-            Dim Root As XElement = XElement.Load(FileName)
+            Dim Root As XElement = XElement.Parse(File.ReadAllText(FileName))
             For Each Setting In Settings
                 Dim Element As XElement = Root.Element(Setting.Name)
                 If Element Is Nothing Then Continue For
