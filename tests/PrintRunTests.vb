@@ -81,13 +81,14 @@ Public Class PrintRunTests
             WaitFor(Function() Printed(Form) = 1, "the label in flight")
             Dim Port As Integer = Fixture.Printer.Port
             Fixture.Printer.Stop()
-            WaitFor(Function() Form.lblPrinterStatus.Text = "Printer connection: Disconnected", "the printer to drop")
-
-            Form.btnPrintPause.PerformClick()
-            WaitFor(Function() Form.btnPrintPause.Text = "Resume", "the run to pause")
-            Assert.Equal("Paused", Level(Form))
-
-            Fixture.StartPrinter(Port)
+            Try
+                WaitFor(Function() Form.lblPrinterStatus.Text = "Printer connection: Disconnected", "the printer to drop")
+                Form.btnPrintPause.PerformClick()
+                WaitFor(Function() Form.btnPrintPause.Text = "Resume", "the run to pause")
+                Assert.Equal("Paused", Level(Form))
+            Finally
+                Fixture.StartPrinter(Port)
+            End Try
             WaitFor(Function() Form.lblPrinterStatus.Text = "Printer connection: Connected", "the printer to come back")
             Form.btnPrintPause.PerformClick()
             WaitFor(Function() Level(Form) = "PrintComplete", "the run to complete")
