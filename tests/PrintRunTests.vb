@@ -16,6 +16,13 @@ Public Class PrintRunTests
         Form.btnPrintStart.PerformClick()
     End Sub
 
+    ''' <summary>Starts a run and pauses it at once, so it stops after the label in flight.</summary>
+    Private Shared Sub StartPausedRun(Form As frmMain, Quantity As Integer)
+        StartRun(Form, Quantity)
+        Form.btnPrintPause.PerformClick()
+        WaitFor(Function() Printed(Form) = 1, "the label in flight")
+    End Sub
+
     Private Shared Function Printed(Form As frmMain) As Integer
         Return CType(Field(Form, "CurrentRun"), PrintRun).PrintedQty
     End Function
@@ -47,10 +54,8 @@ Public Class PrintRunTests
     <Fact>
     Public Sub Pause_StopsAfterTheLabelInFlight_ResumeContinues()
         Using Form = OpenForm()
-            StartRun(Form, 3)
-            Form.btnPrintPause.PerformClick()
+            StartPausedRun(Form, 3)
             Assert.Equal("Resume", Form.btnPrintPause.Text)
-            WaitFor(Function() Printed(Form) = 1, "the label in flight")
             Pump(300)
             Assert.Equal(1, Printed(Form))
             Form.btnPrintPause.PerformClick()
@@ -76,9 +81,7 @@ Public Class PrintRunTests
     <Fact>
     Public Sub PrinterStopped_RunPauses_ResumesAfterRestart()
         Using Form = OpenForm()
-            StartRun(Form, 2)
-            Form.btnPrintPause.PerformClick()
-            WaitFor(Function() Printed(Form) = 1, "the label in flight")
+            StartPausedRun(Form, 2)
             Dim Port As Integer = Fixture.Printer.Port
             Fixture.Printer.Stop()
             Try
@@ -99,9 +102,7 @@ Public Class PrintRunTests
     <Fact>
     Public Sub FailedAnswers_ShowTheErrorPanel_OkRetries()
         Using Form = OpenForm()
-            StartRun(Form, 2)
-            Form.btnPrintPause.PerformClick()
-            WaitFor(Function() Printed(Form) = 1, "the label in flight")
+            StartPausedRun(Form, 2)
             Dim Printer As PrinterControl = CType(Field(Form, "_printerControl"), PrinterControl)
 
             CallPrivate(Form, "OnLabelPrinted", Printer, False, "")
