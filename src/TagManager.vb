@@ -97,7 +97,7 @@ Public Class TagManager
 			CurSerialNumber = 0
 		End If
 
-		If (SerialNumberLimitReached) Then
+		If (CurSerialNumber = UShort.MaxValue) Then
 			Throw New Exception("Tag Pool Depleted. Cannot create any more Tags with given settings")
 		End If
 

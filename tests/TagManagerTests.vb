@@ -30,6 +30,9 @@ Public Class TagManagerTests
         Assert.Equal(1, Tag.SerialNumber)
         Assert.Equal(Today, Tag.MfrDate)
         Assert.Equal(Today, App.Configuration.LastMfrDate)
+        Dim AfterUsedUpDay = Manager(Today.AddDays(-1), UShort.MaxValue).GetNextTag()
+        Assert.Equal(1, AfterUsedUpDay.SerialNumber)
+        Assert.Equal(Today, AfterUsedUpDay.MfrDate)
     End Sub
 
     <Fact>
