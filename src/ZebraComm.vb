@@ -302,26 +302,26 @@ Public Class ZebraComm
                     End If
                 Case 27
                     If CaptureRfidTagBlockData Then
-                        ' cnt is the position in this received chunk, not in a reply, so only an
-                        ' ESC arriving as the first byte of a chunk opens a new reply.
-                        If cnt = 0 Then
+                        ' An ESC first in a received chunk, or with no reply open, opens a new
+                        ' reply.
+                        If cnt = 0 OrElse ReplyHold Is Nothing Then
                             If ReplyHold IsNot Nothing Then
                                 Enqueue(ReplyHold.ToString)
                             End If
                             ReplyHold = New StringBuilder
                         End If
                         Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
-                    Else
+                    ElseIf ReplyHold IsNot Nothing Then
                         ReplyHold.Append(Chr(ThisByte))
                     End If
                 Case 4
-                    ' While a JSON reply is awaited, byte 4 closes the reply and is enqueued with
-                    ' it.
-                    If CaptureRfidTagBlockData Then
+                    ' While a JSON reply is awaited, byte 4 closes the open reply and is enqueued
+                    ' with it. With no reply open it is dropped.
+                    If CaptureRfidTagBlockData AndAlso ReplyHold IsNot Nothing Then
                         Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
                         Enqueue(ReplyHold.ToString)
                         ReplyHold = Nothing
-                    Else
+                    ElseIf ReplyHold IsNot Nothing Then
                         Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
                     End If
                 Case 32 To 126

@@ -25,9 +25,9 @@ Partial Public Class frmMain
     ''' is detached or waited on.
     ''' </summary>
     Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
-        ' Raises FormClosing to any handlers; the steps below run whatever e.Cancel holds
-        ' afterwards.
+        ' Raises FormClosing to any handlers; the steps below run only if none set e.Cancel.
         MyBase.OnFormClosing(e)
+        If e.Cancel Then Return
 
         ReattachScannerEvents()
 

@@ -71,7 +71,7 @@ Partial Public Class frmMain
                     Panel2.Enabled = True
                     btnPrintStart.Enabled = True
 
-                    ' At level Normal, any panel button hides the panel and turns printing mode
+                    ' At level PrintComplete, any panel button hides the panel and turns printing mode
                     ' off.
                     ConfigureMessage("Pause Or Press [Continue] To Resume",
                                     MessageBoxButtons.OK,
@@ -99,7 +99,7 @@ Partial Public Class frmMain
                 ' A record that is missing or not New ends up here.
                 lblPrintStatus.ForeColor = Color.Red
 
-                ' Only OK is shown, and at level EpcLookup it switches to Continuous and sends the
+                ' Only OK is shown, and at level EncodingFailed it switches to Printing and sends the
                 ' next label as the retry.
                 ConfigureMessage($"Error...New RFID Not In Database...Try [Retry]",
                                 MessageBoxButtons.OK,
@@ -201,7 +201,7 @@ Partial Public Class frmMain
 					SendToPrinter()
 					ResetPanel()
 				End If
-			' Behaves exactly like EpcLookup: OK continues printing, Cancel leaves printing mode.
+			' Behaves exactly like EncodingFailed: OK continues printing, Cancel leaves printing mode.
 			Case PrintingLevel.Printing
 				If result = DialogResult.Cancel Then
 					ApplyPrintingMode(False)

@@ -22,8 +22,16 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub MenuExit_ClosesTheForm()
+    Public Sub MenuExit_ClosesTheForm_UnlessAClosingHandlerCancels()
         Dim Form = OpenForm()
+        Dim Keep As FormClosingEventHandler = Sub(s, e) e.Cancel = True
+        AddHandler Form.FormClosing, Keep
+        Form.mnuExit.PerformClick()
+        Form.txtPartNumber.Text = "VI.1001"
+        Form.txtQty.Text = "1"
+        Form.btnPrintStart.PerformClick()
+        WaitFor(Function() Level(Form) = "PrintComplete", "a label after the cancelled close")
+        RemoveHandler Form.FormClosing, Keep
         Form.mnuExit.PerformClick()
         Assert.True(Form.IsDisposed)
     End Sub

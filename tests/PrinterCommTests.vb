@@ -66,10 +66,15 @@ Public Class PrinterCommTests
         Assert.Equal("first", Comm.GetReply(100))
         Assert.Equal("second" & vbCrLf & "line", Comm.GetReply(100))
         Assert.Null(Comm.GetReply(100))
+        Link.Push(ESC & EOT & STX & "third" & ETX)
+        Assert.Equal("third", Comm.GetReply(100))
 
         Link.Answers.Enqueue(ESC & "{""rfid.log.enabled"":""T""}" & EOT & STX & "next" & ETX)
         Assert.Equal(ESC & "{""rfid.log.enabled"":""T""}" & EOT, Comm.SendJSONSGD("{""rfid.log.enabled"":null}"))
         Assert.Equal("next", Comm.GetReply(100))
+        Link.Answers.Enqueue(vbLf & ESC & "{}" & EOT & EOT & STX & "last" & ETX)
+        Assert.Equal(ESC & "{}" & EOT, Comm.SendJSONSGD("{}"))
+        Assert.Equal("last", Comm.GetReply(100))
     End Sub
 
 End Class
