@@ -77,7 +77,7 @@ Public Class TagManager
 					mLastSerialNumber = iCurSerialNumber
 					App.Configuration.LastSerialNumber = mLastSerialNumber
 
-					Dim bSaved As Boolean = App.Configuration.Save()
+					App.Configuration.Save()
 				End If
 			End If
 			Return objTagId
@@ -87,7 +87,6 @@ Public Class TagManager
 	End Function
 
 	Protected Function Build(ByRef CurMfrDate As Date, ByRef CurSerialNumber As UInt16) As AIM128
-		Dim dtNow As Date = Date.UtcNow
 		CurMfrDate = mLastMfrDate
 		CurSerialNumber = mLastSerialNumber
 

@@ -66,10 +66,10 @@ Public Class ZebraComm
 
         ' An already open connector is reused as is; either way the link is probed.
         If Not Connector.IsConnected Then
-            Dim X As Boolean = Connector.Connect()
+            Connector.Connect()
         End If
 
-        Dim DummyStaticLink As Boolean = IsConnectedLink()
+        IsConnectedLink()
     End Sub
 
     Public Function ConnectEthernet(IPAddress As String, Optional Port As Integer = ETHERNET_PORT) As Boolean
@@ -165,7 +165,7 @@ Public Class ZebraComm
         ' Old replies are dropped first so the three status lines are not taken from an earlier
         ' command.
         While ReplyQueue.Count > 0
-            Dim Discard As String = ReplyQueue.Dequeue
+            ReplyQueue.Dequeue()
         End While
 
         If SendData(Chr(27) & "$+") Then
@@ -206,7 +206,7 @@ Public Class ZebraComm
 
             ReplyQueue.Clear()
             ' Whatever arrives first within the timeout is returned as the configuration.
-            Dim InitialReply As Boolean = SendData("")
+            SendData("")
             GetConfig = GetReply()
 
         Catch ex As Exception
@@ -239,7 +239,7 @@ Public Class ZebraComm
     Private Sub GetReplyTimeout(state As Object)
         Dim TimeoutEvent = TryCast(state, AutoResetEvent)
         If TimeoutEvent IsNot Nothing Then
-            Dim Signalled As Boolean = TimeoutEvent.Set()
+            TimeoutEvent.Set()
         End If
     End Sub
 
@@ -293,7 +293,7 @@ Public Class ZebraComm
                 ' unframed line.
                 Case 13, 10
                     If ReplyHold IsNot Nothing Then
-                        Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
+                        ReplyHold.Append(Chr(ThisByte))
                     ElseIf ReplyOverride IsNot Nothing Then
                         ReplyOverrideString = ReplyOverride.ToString
                         ReplyOverride = Nothing
@@ -310,7 +310,7 @@ Public Class ZebraComm
                             End If
                             ReplyHold = New StringBuilder
                         End If
-                        Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
+                        ReplyHold.Append(Chr(ThisByte))
                     ElseIf ReplyHold IsNot Nothing Then
                         ReplyHold.Append(Chr(ThisByte))
                     End If
@@ -318,11 +318,11 @@ Public Class ZebraComm
                     ' While a JSON reply is awaited, byte 4 closes the open reply and is enqueued
                     ' with it. With no reply open it is dropped.
                     If CaptureRfidTagBlockData AndAlso ReplyHold IsNot Nothing Then
-                        Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
+                        ReplyHold.Append(Chr(ThisByte))
                         Enqueue(ReplyHold.ToString)
                         ReplyHold = Nothing
                     ElseIf ReplyHold IsNot Nothing Then
-                        Dim Appended As StringBuilder = ReplyHold.Append(Chr(ThisByte))
+                        ReplyHold.Append(Chr(ThisByte))
                     End If
                 Case 32 To 126
                     If ReplyHold IsNot Nothing Then
@@ -331,7 +331,7 @@ Public Class ZebraComm
                         If ReplyOverride Is Nothing Then
                             ReplyOverride = New StringBuilder
                         End If
-                        Dim Appended As StringBuilder = ReplyOverride.Append(Chr(ThisByte))
+                        ReplyOverride.Append(Chr(ThisByte))
                     End If
             End Select
         Next
@@ -388,7 +388,7 @@ Public Class ZebraComm
             ' header and one blank padded line.
             Dim CopyRxHistoryToBuffer(RxHistory.Count - 1) As Byte
             RxHistory.CopyTo(CopyRxHistoryToBuffer, 0)
-            Dim h = System.Threading.ThreadPool.QueueUserWorkItem(AddressOf WriteToFileFromASeparateThread, CopyRxHistoryToBuffer)
+            System.Threading.ThreadPool.QueueUserWorkItem(AddressOf WriteToFileFromASeparateThread, CopyRxHistoryToBuffer)
         End Sub
         Private Sub WriteToFileFromASeparateThread(RxHistoryBuffer As Object)
             Dim buffer = TryCast(RxHistoryBuffer, Byte())

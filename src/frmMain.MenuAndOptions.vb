@@ -72,7 +72,7 @@ Partial Public Class frmMain
 
 	Private Shared Function MapState(ByVal state As Integer) As Integer
 		Select Case state
-			Case 0
+			Case MessageBoxDefaultButton.Button1
 				Return 0
 			Case MessageBoxDefaultButton.Button2
 				Return 1
@@ -125,7 +125,7 @@ Partial Public Class frmMain
 		observation.Antenna = 0
 		observation.SetAimData(aimData)
 
-		Dim isBuffered = _hostControl.AddToAimDirectBuffer(observation)
+		_hostControl.AddToAimDirectBuffer(observation)
 
 	End Sub
 
@@ -154,10 +154,10 @@ Partial Public Class frmMain
 			Dim cacheCardByte = App.Configuration.CardByte
 			Dim cacheCardRestartTimeoutSeconds = App.Configuration.CardRestartTimeoutSeconds
 
-			Dim okCancel = passwordDialog.ShowDialog()
+			passwordDialog.ShowDialog()
 
 			If App.Configuration.BarcodePort <> cacheBarcodePort Then
-				Dim isDisabled = _printerControl.DisableComms(0)
+				_printerControl.DisableComms(0)
 				_printerControl.CommsPort = App.Configuration.BarcodePort
 				_printerControl.EnableComms()
 			End If

@@ -268,7 +268,7 @@ Partial Public Class frmMain
 
 	Private Sub UpdateHostStatus()
 
-		Dim IsConnected As Boolean = CType(0, Byte)
+		Dim IsConnected As Boolean = False
 		Dim PendingCount As Integer = 0
 
 		If (_hostControl IsNot Nothing) Then
@@ -296,7 +296,7 @@ Partial Public Class frmMain
 
 	Private Sub UpdatePrinterStatus()
 
-		Dim IsConnected As Boolean = CType(0, Byte)
+		Dim IsConnected As Boolean = False
 
 		If (_printerControl IsNot Nothing) Then
 
@@ -314,7 +314,7 @@ Partial Public Class frmMain
 
 	Private Sub UpdateScannerStatus()
 
-		Dim IsConnected As Boolean = CType(0, Byte)
+		Dim IsConnected As Boolean = False
 
 		If (_barcodeEngine IsNot Nothing) Then
 

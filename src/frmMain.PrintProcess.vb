@@ -188,8 +188,7 @@ Partial Public Class frmMain
 	Private Sub OnActionButtonClick(sender As Object, e As EventArgs) Handles btnPrintStatusOK.Click, btnPrintStatusCancel.Click, btnPrintStatusResume.Click
 		' The sender must be a SimpleButton whose DialogResult was set by ArrangeButtons.
 		Dim result As DialogResult = DirectCast(sender, SimpleButton).DialogResult
-		Dim level As PrintingLevel = _currentLevel
-		Select Case level
+		Select Case _currentLevel
 			Case PrintingLevel.EncodingFailed
 				If result = DialogResult.Cancel Then
 					ApplyPrintingMode(False)

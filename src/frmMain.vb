@@ -87,11 +87,11 @@ Partial Public Class frmMain
 #Region "Private Fields"
 
     ''' <summary>
-    ''' Each channel goes through a Byte conversion, so every argument has to stay within 0-255.
+    ''' FromArgb throws unless every channel lies within 0-255.
     ''' </summary>
-    Private DisconnectedColor As Color = Color.FromArgb(CType(CType(225, Byte), Integer), CType(CType(237, Byte), Integer), CType(CType(251, Byte), Integer))
-    Private _secondaryColor As Color = Color.FromArgb(CType(CType(75, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(125, Byte), Integer))
-    Private ConnectedColor As Color = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(204, Byte), Integer))
+    Private DisconnectedColor As Color = Color.FromArgb(225, 237, 251)
+    Private _secondaryColor As Color = Color.FromArgb(75, 100, 125)
+    Private ConnectedColor As Color = Color.FromArgb(255, 255, 204)
 
     Private _hostControl As HostControl
 
