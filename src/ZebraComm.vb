@@ -38,13 +38,13 @@ Public Class ZebraComm
     End Property
 
     Private Function IsConnectedLink() As Boolean
-        Dim Command As String = Nothing
+        Dim HostId As String = Nothing
         If Conn IsNot Nothing Then
             If Conn.IsConnected Then
 
                 ' GetHostId doubles as a liveness probe. A link that is open but silent counts as
                 ' disconnected and is closed.
-                isConnected_mv = GetHostId(Command)
+                isConnected_mv = GetHostId(HostId)
                 If isConnected_mv = False Then
                     'DISCONNECT is only called when the printer does not answer
                     Conn.Disconnect()

@@ -29,7 +29,7 @@ Partial Public Class frmMain
         MyBase.OnFormClosing(e)
         If e.Cancel Then Return
 
-        ReattachScannerEvents()
+        DisconnectScanners()
 
         ' Blocks the UI thread for up to this limit while background work tied to the printer and
         ' host controls finishes. The form stays unresponsive for that time, so raising the limit

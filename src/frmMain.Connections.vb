@@ -133,7 +133,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ReattachScannerEvents()
+    Private Sub DisconnectScanners()
 
         Try
 
@@ -147,7 +147,7 @@ Partial Public Class frmMain
 
         Catch exception As Exception
 
-            Log.Message(LogLevel.Error, "{0}.{1}: {2}", Me.Name, "ReattachScannerEvents", exception.Message)
+            Log.Message(LogLevel.Error, "{0}.{1}: {2}", Me.Name, "DisconnectScanners", exception.Message)
 
         End Try
 

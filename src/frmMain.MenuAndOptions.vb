@@ -70,8 +70,8 @@ Partial Public Class frmMain
 		Return results
 	End Function
 
-	Private Shared Function MapState(ByVal state As Integer) As Integer
-		Select Case state
+	Private Shared Function DefaultButtonIndex(ByVal defaultButton As Integer) As Integer
+		Select Case defaultButton
 			Case MessageBoxDefaultButton.Button1
 				Return 0
 			Case MessageBoxDefaultButton.Button2
@@ -144,17 +144,17 @@ Partial Public Class frmMain
 	Private Sub ShowOptionsDialog(ByVal sender As Object, ByVal e As EventArgs) Handles mnuOptions.Click
 
 		Dim cancelled As Boolean = False
-		Dim request = CheckPasswordEntry(App.Configuration.AdminPassword, cancelled)
+		Dim isAdmin = CheckPasswordEntry(App.Configuration.AdminPassword, cancelled)
 
 		If cancelled Then Return
 
-		Using passwordDialog = New frmOptions(request)
+		Using optionsDialog = New frmOptions(isAdmin)
 			Dim cacheBarcodePort = App.Configuration.BarcodePort
 			Dim cacheFieldByte = App.Configuration.FieldByte
 			Dim cacheCardByte = App.Configuration.CardByte
 			Dim cacheCardRestartTimeoutSeconds = App.Configuration.CardRestartTimeoutSeconds
 
-			passwordDialog.ShowDialog()
+			optionsDialog.ShowDialog()
 
 			If App.Configuration.BarcodePort <> cacheBarcodePort Then
 				_printerControl.DisableComms(0)

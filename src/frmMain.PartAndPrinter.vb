@@ -13,7 +13,7 @@ Partial Public Class frmMain
 
 	''' <summary>
 	''' Routes a scan by its trimmed text: "VI." goes to the part number box and "http" to the
-	''' barrel size box. An unknown barcode type, or any other text, is logged and shown in a
+	''' quantity box. An unknown barcode type, or any other text, is logged and shown in a
 	''' warning instead.
 	''' </summary>
 	Protected Sub HandleBarcodeRead(ByVal Barcode As ZBCData)
@@ -171,7 +171,7 @@ Partial Public Class frmMain
 
 		Else
 
-			PrintTagLabel(Printed, ZPL)
+			HandleLabelPrinted(Printed, ZPL)
 
 		End If
 
@@ -184,7 +184,7 @@ Partial Public Class frmMain
 
 	Private Sub OnPrintClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintStart.Click
 
-		' Run values come from the validated part and the selected barrel size.
+		' Run values come from the validated part and the quantity box.
 		CurrentRun = New PrintRun(CurrentPart.ToPart,
 						 CurrentPart.Description, CInt(txtQty.Text))
 
@@ -213,9 +213,9 @@ Partial Public Class frmMain
 
 	''' <summary>
 	''' Toggles between Printing and Paused, and resuming sends to the printer again. Nothing
-	''' happens while Stopped.
+	''' happens at other levels.
 	''' </summary>
-	Private Sub OnLevelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPause.Click
+	Private Sub OnPauseClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPause.Click
 
 		Select Case _currentLevel
 
@@ -235,20 +235,20 @@ Partial Public Class frmMain
 	End Sub
 
 
-	Private Sub OnAutoPrintChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCancel.Click
+	Private Sub OnCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintCancel.Click
 
-		ApplyPrintingMode(True)
+		StopPrinting(True)
 
 	End Sub
 
 
-	Private Sub ApplyPrintingMode(ByVal Reset As Boolean)
+	Private Sub StopPrinting(ByVal ClearInputs As Boolean)
 
 		_currentLevel = PrintingLevel.Idle
 
 		btnPrintCancel.Enabled = False
 
-		If (Reset) Then
+		If (ClearInputs) Then
 
 			txtPartNumber.Text = Nothing
 			AssignLabel(lblPrintItemDescription, CStr(Nothing))

@@ -17,11 +17,11 @@ Partial Public Class frmMain
 
 #Region " Print Process "
 
-    Private Sub PrintTagLabel(addNewLine As Boolean, epc As String)
-        ' VB And does not short-circuit, so epc.Length is read even when addNewLine is False and
+    Private Sub HandleLabelPrinted(printed As Boolean, epc As String)
+        ' VB And does not short-circuit, so epc.Length is read even when printed is False and
         ' epc must never be Nothing. Only EPCs of the configured length are looked up; anything
         ' else takes the final Else branch.
-        If (addNewLine) And (epc.Length = Settings.RFID.PrintRequestEPCLength) Then
+        If (printed) And (epc.Length = Settings.RFID.PrintRequestEPCLength) Then
             ' Check the database to see if a record already exists.
             Dim pl As RFIDPrintLogRecord = dbLog.PrintLog.ByEPC(epc)
             If pl Is Nothing Then
@@ -119,7 +119,7 @@ Partial Public Class frmMain
             Panel2.Enabled = False
             btnPrintStart.Enabled = False
 
-            ' Reached when addNewLine is False or the EPC length differs from the setting.
+            ' Reached when printed is False or the EPC length differs from the setting.
             ConfigureMessage($"Next Label Requires RFID Input",
                            MessageBoxButtons.OK,
                            MessageBoxIcon.Error,
@@ -156,8 +156,7 @@ Partial Public Class frmMain
 	''' Stores the message settings and shows the message panel.
 	''' </summary>
 	Private Sub ConfigureMessage(message As String, buttons As MessageBoxButtons, icon As MessageBoxIcon, defaultButton As MessageBoxDefaultButton, options As MessageBoxOptions)
-		' _lastPrintedTag holds the panel message text, which LoadPanel shows.
-		_lastPrintedTag = message
+		_messageText = message
 		_messageButtons = buttons
 		_messageIcon = icon
 		_messageDefaultButton = defaultButton
@@ -180,7 +179,7 @@ Partial Public Class frmMain
 	''' </summary>
 	Protected Sub LoadPanel()
 		lblIcon.ImageIndex = GetIconCode(_messageIcon)
-		lblPrintStatus.Text = _lastPrintedTag
+		lblPrintStatus.Text = _messageText
 		lblPrintStatus.TextAlign = ToContentAlignment(_messageOptions)
 		ArrangeButtons(_messageButtons, _messageDefaultButton)
 	End Sub
@@ -191,7 +190,7 @@ Partial Public Class frmMain
 		Select Case _currentLevel
 			Case PrintingLevel.EncodingFailed
 				If result = DialogResult.Cancel Then
-					ApplyPrintingMode(False)
+					StopPrinting(False)
 					ResetPanel()
 				ElseIf result = DialogResult.OK Then
 					_currentLevel = PrintingLevel.Printing
@@ -203,7 +202,7 @@ Partial Public Class frmMain
 			' Behaves exactly like EncodingFailed: OK continues printing, Cancel leaves printing mode.
 			Case PrintingLevel.Printing
 				If result = DialogResult.Cancel Then
-					ApplyPrintingMode(False)
+					StopPrinting(False)
 					ResetPanel()
 				ElseIf result = DialogResult.OK Then
 					_currentLevel = PrintingLevel.Printing
@@ -214,7 +213,7 @@ Partial Public Class frmMain
 				End If
 			Case PrintingLevel.PrintComplete
 				ResetPanel()
-				ApplyPrintingMode(False)
+				StopPrinting(False)
 		End Select
 	End Sub
 
@@ -232,9 +231,9 @@ Partial Public Class frmMain
 		' them from the same values.
 		results = ResultsForButtons(_messageButtons)
 		' defaultIndex is a position within results, not within allButtons.
-		defaultIndex = MapState(CInt(_messageDefaultButton))
-		' Buttons are filled from the right end. Two results give offset 1, so btnAction2 and
-		' btnAction3 are used. More than three results would make offset negative.
+		defaultIndex = DefaultButtonIndex(CInt(_messageDefaultButton))
+		' Buttons are filled from the right end. Two results give offset 1, so btnPrintStatusCancel
+		' and btnPrintStatusResume are used. More than three results would make offset negative.
 		offset = allButtons.Length - results.Count
 		For index As Integer = 0 To results.Count - 1
 			Dim button As SimpleButton = allButtons(offset + index)

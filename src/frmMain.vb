@@ -130,7 +130,7 @@ Partial Public Class frmMain
     Private Const StatePaused As Integer = 2
     Private Const StateDone As Integer = 3
 
-    Private _lastPrintedTag As String
+    Private _messageText As String
     Private _messageButtons As MessageBoxButtons
     Private _messageIcon As MessageBoxIcon
     Private _messageDefaultButton As MessageBoxDefaultButton
